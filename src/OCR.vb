@@ -35,7 +35,9 @@ Public Class OCR
         ' The engine reads the image by path, not from the picture box, so this path is kept
         ' separately.
         imagefile = LoadImageDlg.FileName
+        Dim previousImage As Image = ImageOCR.Image
         ImageOCR.Image = Image.FromFile(LoadImageDlg.FileName)
+        If Not (previousImage Is Nothing) Then previousImage.Dispose()
         isImage = True
     End Sub
 

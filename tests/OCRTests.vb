@@ -30,6 +30,10 @@ Public Class OCRTests
         window.Show()
         Answer(window.LoadImage, Bitmap("LOAD"))
         Assert.Equal(New Size(600, 120), window.ImageOCR.Image.Size)
+        ' Loading another image releases the one shown before.
+        Dim first As Image = window.ImageOCR.Image
+        Answer(window.LoadImage, Bitmap("AGAIN"))
+        Assert.Throws(Of ArgumentException)(Function() first.Width)
         window.TextBox.Text = "typed text"
         Dim saved As String = Path.GetTempFileName() & ".txt"
         Answer(window.Save, saved)
