@@ -49,8 +49,6 @@ Public Class OCR
 
 
         If (isImage = True) Then
-            engine = New Object
-
             ' The engine is late bound through its ProgID, so a misspelled member below fails only
             ' at run time, on the click.
             engine = CreateObject("OCREngine.OCR.1")
