@@ -85,7 +85,7 @@ Public Class OCR
             End If
 
             writer = New StreamWriter(savetextdlg.OpenFile)
-            writer.Write(OCRresult.ToCharArray)
+            writer.Write(OCRresult)
             writer.Close()
         Else : MsgBox("Must Load Image")
         End If
